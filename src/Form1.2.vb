@@ -1,0 +1,41 @@
+Partial Public Class Form1
+    Inherits System.Windows.Forms.Form
+
+#Region " 代码由Windows窗体设计器生成 "
+
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+
+#End Region
+
+    Private Sub FileDragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+        Dim isFileDrop As Boolean
+        isFileDrop = e.Data.GetDataPresent(System.Windows.Forms.DataFormats.FileDrop)
+        If isFileDrop Then
+            e.Effect = DragDropEffects.Copy
+        Else
+            '无文件拖入禁止拖放
+            e.Effect = DragDropEffects.None
+        End If
+    End Sub
+
+    Private Sub FileDragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+        ' FileDrop data is an array of full paths. A drop only arrives after Copy was allowed, so
+        ' the array is present here.
+        Dim str() As String = e.Data.GetData(DataFormats.FileDrop)
+        ' Replaces any earlier list instead of appending to it.
+        TextBox1.Text = String.Join(Environment.NewLine, str)
+    End Sub
+
+    ''' <summary>
+    ''' Same file-only check as FileDragEnter, repeated on each move.
+    ''' </summary>
+    Private Sub FileDragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+        Dim isA As Boolean
+        isA = e.Data.GetDataPresent(DataFormats.FileDrop)
+        If isA Then
+            e.Effect = DragDropEffects.Copy
+        Else
+            e.Effect = DragDropEffects.None
+        End If
+    End Sub
+End Class
