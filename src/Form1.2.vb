@@ -7,7 +7,7 @@ Partial Public Class Form1
 
 #End Region
 
-    Private Sub FileDragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub FileDragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox1.DragEnter, Panel1.DragEnter
         Dim isFileDrop As Boolean
         isFileDrop = e.Data.GetDataPresent(System.Windows.Forms.DataFormats.FileDrop)
         If isFileDrop Then
@@ -18,7 +18,7 @@ Partial Public Class Form1
         End If
     End Sub
 
-    Private Sub FileDragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub FileDragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox1.DragDrop
         ' FileDrop data is an array of full paths. A drop only arrives after Copy was allowed, so
         ' the array is present here.
         Dim str() As String = e.Data.GetData(DataFormats.FileDrop)
@@ -29,7 +29,7 @@ Partial Public Class Form1
     ''' <summary>
     ''' Same file-only check as FileDragEnter, repeated on each move.
     ''' </summary>
-    Private Sub FileDragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub FileDragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox1.DragOver, Panel1.DragOver
         Dim isA As Boolean
         isA = e.Data.GetDataPresent(DataFormats.FileDrop)
         If isA Then

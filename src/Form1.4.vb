@@ -5,7 +5,7 @@ Partial Public Class Form1
     Inherits Form
 
     '加密
-    Private Sub ProcessSelectedFiles(sender As Object, e As EventArgs)
+    Private Sub ProcessSelectedFiles(sender As Object, e As EventArgs) Handles Button4.Click
         Dim FileCount() As String
         Dim FilePath As String = Nothing
         Dim Key As String
@@ -14,7 +14,7 @@ Partial Public Class Form1
         Dim fs As FileStream = Nothing
         Dim ck As Boolean
         TextBox.Text = ""
-        FileCount = OpenFileDialog1.FileNames
+        FileCount = TextBox1.Lines
         For i = 0 To FileCount.Length - 1
             Dim NewFileCountName As String = FileCount(i)
             NewFileCountName = Trim(NewFileCountName)
@@ -24,15 +24,15 @@ Partial Public Class Form1
             End If
             Key = Password
             FileData = File.ReadAllBytes(NewFileCountName)
-            Arr = Encrypt(FileData, Key)
+            Arr = AesTransform(FileData, Key)
             If RadioButton1.Checked Then
-                FilePath = SourceFolder.Substring(0, TextBox1.Text.Length)
+                FilePath = Path.GetDirectoryName(NewFileCountName)
             ElseIf RadioButton2.Checked Then
                 FilePath = "" & FolderBrowserDialog1.SelectedPath
             End If
             Try
                 Dim NewFileName As String = Path.GetFileNameWithoutExtension(NewFileCountName) + ".jp"
-                NewFileName = FilePath + NewFileName
+                NewFileName = Path.Combine(FilePath, NewFileName)
                 fs = New FileStream(NewFileName, FileMode.Create)
                 Try
                     Dim KeyBytes() As Byte = Encoding.UTF8.GetBytes(Key.PadRight(32))
@@ -50,5 +50,11 @@ Partial Public Class Form1
             End Try
         Next
     End Sub
+
+    Private ReadOnly Property Password As String
+        Get
+            Return TextBox4.Text
+        End Get
+    End Property
 
 End Class

@@ -16,6 +16,14 @@ Partial Public Class Form1
         End Try
     End Sub
 
+    Private Shared Sub CloseItem(ByVal item As IDisposable)
+        item.Dispose()
+    End Sub
+
+    Private Sub SetOpenState(ByVal form As Form1, ByVal disposing As Boolean)
+        MyBase.Dispose(disposing)
+    End Sub
+
     'Windows 窗体设计器所必需的
     Private _components As System.ComponentModel.IContainer
 
