@@ -1,12 +1,6 @@
-Imports 文件加密工具
-Namespace Global.DesktopAppShell
-    Partial Friend Class MainApplication
+Namespace My
+    Partial Friend Class MyApplication
         Inherits Global.Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase
-
-        <Global.System.STAThread()> _
-        Shared Sub Main(ByVal args() As String)
-            Call New MainApplication().Run(args)
-        End Sub
 
         <Global.System.Diagnostics.DebuggerStepThrough()> _
         Protected Overrides Sub OnCreateMainForm()
