@@ -11,6 +11,14 @@ Partial Class Form1
     Friend WithEvents TextBox As System.Windows.Forms.TextBox
     Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
     Friend WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
+    Friend WithEvents Button3 As System.Windows.Forms.Button
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+
+#Region " 代码由Windows窗体设计器生成 "
+
+    Friend WithEvents Button4 As System.Windows.Forms.Button
+
+#End Region
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()

@@ -1,12 +1,6 @@
 Partial Public Class Form1
     Inherits System.Windows.Forms.Form
 
-#Region " 代码由Windows窗体设计器生成 "
-
-    Friend WithEvents Button4 As System.Windows.Forms.Button
-
-#End Region
-
     Private Sub FileDragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles TextBox1.DragEnter, Panel1.DragEnter
         Dim isFileDrop As Boolean
         isFileDrop = e.Data.GetDataPresent(System.Windows.Forms.DataFormats.FileDrop)
