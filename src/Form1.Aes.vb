@@ -5,22 +5,22 @@ Partial Public Class Form1
 
 #Region "AES算法实现"
     Private Function AesTransform(ByVal data() As Byte, ByVal password As String) As Byte()
-        Dim aftertranform() As Byte = EncodeKey(GetKeyEncoding(), NormalizeKey(password, 32))
+        Dim key() As Byte = EncodeKey(GetKeyEncoding(), NormalizeKey(password, 32))
         Dim iv(15) As Byte
-        Dim decrypter As ICryptoTransform
+        Dim encryptor As ICryptoTransform
         Dim aesAlg As AesManaged
-        Dim roundTripDecryptedString() As Byte
+        Dim encrypted() As Byte
         aesAlg = New AesManaged()
         Try
-            SetKey(aesAlg, aftertranform)
+            SetKey(aesAlg, key)
             SetIV(aesAlg, iv)
-            ProcessWithPadding(aesAlg, PaddingMode.PKCS7)
-            decrypter = CreateTransform(aesAlg)
+            SetPadding(aesAlg, PaddingMode.PKCS7)
+            encryptor = CreateTransform(aesAlg)
             Try
-                roundTripDecryptedString = TransformData(decrypter, data, 0, data.Length)
+                encrypted = TransformData(encryptor, data, 0, data.Length)
             Finally
-                If decrypter IsNot Nothing Then
-                    DisposeTransform(decrypter)
+                If encryptor IsNot Nothing Then
+                    DisposeTransform(encryptor)
                 End If
             End Try
         Finally
@@ -28,7 +28,7 @@ Partial Public Class Form1
                 CloseItem(aesAlg)
             End If
         End Try
-        Return roundTripDecryptedString
+        Return encrypted
     End Function
 
     Private Shared Function GetKeyEncoding() As System.Text.Encoding
@@ -51,7 +51,7 @@ Partial Public Class Form1
         aesAlg.IV = iv
     End Sub
 
-    Private Shared Sub ProcessWithPadding(ByVal aesAlg As SymmetricAlgorithm, ByVal padding As PaddingMode)
+    Private Shared Sub SetPadding(ByVal aesAlg As SymmetricAlgorithm, ByVal padding As PaddingMode)
         aesAlg.Padding = padding
     End Sub
 

@@ -6,38 +6,38 @@ Partial Public Class Form1
 
     '加密
     Private Sub ProcessSelectedFiles(sender As Object, e As EventArgs) Handles Button4.Click
-        Dim FileCount() As String
-        Dim FilePath As String = Nothing
+        Dim FileNames() As String
+        Dim FolderPath As String = Nothing
         Dim Key As String
         Dim FileData() As Byte
-        Dim Arr() As Byte
+        Dim EncryptedData() As Byte
         Dim fs As FileStream = Nothing
         Dim ck As Boolean
         TextBox.Text = ""
-        FileCount = TextBox1.Lines
-        For i = 0 To FileCount.Length - 1
-            Dim NewFileCountName As String = FileCount(i)
-            NewFileCountName = Trim(NewFileCountName)
-            If Not File.Exists(NewFileCountName) Then
+        FileNames = TextBox1.Lines
+        For i = 0 To FileNames.Length - 1
+            Dim FileName As String = FileNames(i)
+            FileName = Trim(FileName)
+            If Not File.Exists(FileName) Then
                 TextBox.Text = TextBox.Text & "" & Environment.NewLine
                 Continue For
             End If
             Key = Password
-            FileData = File.ReadAllBytes(NewFileCountName)
-            Arr = AesTransform(FileData, Key)
+            FileData = File.ReadAllBytes(FileName)
+            EncryptedData = AesTransform(FileData, Key)
             If RadioButton1.Checked Then
-                FilePath = Path.GetDirectoryName(NewFileCountName)
+                FolderPath = Path.GetDirectoryName(FileName)
             ElseIf RadioButton2.Checked Then
-                FilePath = "" & FolderBrowserDialog1.SelectedPath
+                FolderPath = "" & FolderBrowserDialog1.SelectedPath
             End If
             Try
-                Dim NewFileName As String = Path.GetFileNameWithoutExtension(NewFileCountName) + ".jp"
-                NewFileName = Path.Combine(FilePath, NewFileName)
+                Dim NewFileName As String = Path.GetFileNameWithoutExtension(FileName) + ".jp"
+                NewFileName = Path.Combine(FolderPath, NewFileName)
                 fs = New FileStream(NewFileName, FileMode.Create)
                 Try
                     Dim KeyBytes() As Byte = Encoding.UTF8.GetBytes(Key.PadRight(32))
                     fs.Write(KeyBytes, 0, KeyBytes.Length)
-                    fs.Write(Arr, 0, Arr.Length)
+                    fs.Write(EncryptedData, 0, EncryptedData.Length)
                 Finally
                     ck = fs IsNot Nothing
                     If ck Then

@@ -3,9 +3,9 @@ Partial Public Class Form1
 
     Private Sub HandleFileDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Panel1.DragDrop
         ' FileDrop data holds one full path per dropped file or folder.
-        Dim filepath As String() = e.Data.GetData(DataFormats.FileDrop)
+        Dim paths As String() = e.Data.GetData(DataFormats.FileDrop)
 
-        SetText(Panel1, FilePath2Str(filepath))
+        SetText(Panel1, FilePath2Str(paths))
 
     End Sub
 

@@ -4,24 +4,24 @@ Partial Public Class Form1
     Inherits Form
 
     Private Function GenerateRandomText() As String
-        Dim key As String, rc As RandomNumberGenerator, Random_key As String, i As Integer
+        Dim key As String, rc As RandomNumberGenerator, charSet As String, i As Integer
         key = ""
-        Random_key = CStr(CreateFromId(848))
+        charSet = CStr(CreateFromId(848))
         rc = New RNGCryptoServiceProvider
         ' 0 To 31 is inclusive, so the result has 32 characters.
         For i = 0 To 31
-            key = key & Random_key.Chars(NextSecureIndex(rc, Random_key.Length))
+            key = key & charSet.Chars(NextSecureIndex(rc, charSet.Length))
         Next
         Return key
     End Function
 
     Private Function GenerateRandomKey() As String
-        Dim key As String, rc As RandomNumberGenerator, Random_key As String, i As Integer
-        Random_key = Forwarding.ApiForwarders.GetString(1710)
+        Dim key As String, rc As RandomNumberGenerator, charSet As String, i As Integer
+        charSet = Forwarding.ApiForwarders.GetString(1710)
         rc = New RNGCryptoServiceProvider
         key = ""
         For i = 0 To 31
-            key = key & Random_key.Chars(NextSecureIndex(rc, Random_key.Length))
+            key = key & charSet.Chars(NextSecureIndex(rc, charSet.Length))
         Next
         Return key
     End Function

@@ -12,7 +12,7 @@ Partial Public Class Form1
             End If
         Finally
             ' Runs even if releasing the components throws.
-            SetOpenState(Me, disposing)
+            BaseDispose(Me, disposing)
         End Try
     End Sub
 
@@ -20,7 +20,7 @@ Partial Public Class Form1
         item.Dispose()
     End Sub
 
-    Private Sub SetOpenState(ByVal form As Form1, ByVal disposing As Boolean)
+    Private Sub BaseDispose(ByVal form As Form1, ByVal disposing As Boolean)
         MyBase.Dispose(disposing)
     End Sub
 
