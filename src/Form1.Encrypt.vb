@@ -12,14 +12,13 @@ Partial Public Class Form1
         Dim FileData() As Byte
         Dim EncryptedData() As Byte
         Dim fs As FileStream = Nothing
-        Dim ck As Boolean
         TextBox.Text = ""
         FileNames = TextBox1.Lines
         For i = 0 To FileNames.Length - 1
             Dim FileName As String = FileNames(i)
             FileName = Trim(FileName)
             If Not File.Exists(FileName) Then
-                TextBox.Text = TextBox.Text & "" & Environment.NewLine
+                TextBox.Text = TextBox.Text & Environment.NewLine
                 Continue For
             End If
             Key = Password
@@ -28,7 +27,7 @@ Partial Public Class Form1
             If RadioButton1.Checked Then
                 FolderPath = Path.GetDirectoryName(FileName)
             ElseIf RadioButton2.Checked Then
-                FolderPath = "" & FolderBrowserDialog1.SelectedPath
+                FolderPath = FolderBrowserDialog1.SelectedPath
             End If
             Try
                 Dim NewFileName As String = Path.GetFileNameWithoutExtension(FileName) + ".jp"
@@ -39,12 +38,11 @@ Partial Public Class Form1
                     fs.Write(KeyBytes, 0, KeyBytes.Length)
                     fs.Write(EncryptedData, 0, EncryptedData.Length)
                 Finally
-                    ck = fs IsNot Nothing
-                    If ck Then
+                    If fs IsNot Nothing Then
                         fs.Close()
                     End If
                 End Try
-                TextBox.Text = TextBox.Text & "" & NewFileName & Environment.NewLine
+                TextBox.Text = TextBox.Text & NewFileName & Environment.NewLine
             Catch ex As Exception
                 TextBox.Text = TextBox.Text & "加密失败 : " & ex.Message & Environment.NewLine
             End Try
